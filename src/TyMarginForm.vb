@@ -1,0 +1,41 @@
+Public Class TyMarginForm
+
+    Private Sub TyMarginForm2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Location = New Point(350, 250)
+        MarginL.Text = My.Settings.tyLeftMargin.ToString
+        MarginR.Text = My.Settings.tyRightMargin.ToString
+        MarginT.Text = My.Settings.tyTopMargin.ToString
+        MarginB.Text = My.Settings.tyBottomMargin.ToString
+    End Sub
+
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        ' Each text is compared as a number, not as a string, so "9" is raised to 10 and "100" is
+        ' lowered to 40.
+        If MarginL.Text < 10 Then MarginL.Text = "10"
+        If MarginL.Text > 40 Then MarginL.Text = "40"
+        If MarginR.Text < 10 Then MarginR.Text = "10"
+        If MarginR.Text > 40 Then MarginR.Text = "40"
+        If MarginT.Text < 10 Then MarginT.Text = "10"
+        If MarginT.Text > 40 Then MarginT.Text = "40"
+        If MarginB.Text < 10 Then MarginB.Text = "10"
+        If MarginB.Text > 40 Then MarginB.Text = "40"
+
+        ' Clamping runs first, so only values from 10 to 40 reach the saved settings.
+        My.Settings.tyLeftMargin = MarginL.Text
+        My.Settings.tyRightMargin = MarginR.Text
+        My.Settings.tyTopMargin = MarginT.Text
+        My.Settings.tyBottomMargin = MarginB.Text
+        My.Settings.Save()
+
+        ' ShowDialog returns this result to the caller.
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.DialogResult = DialogResult.Cancel
+        Me.Close()
+
+    End Sub
+End Class
