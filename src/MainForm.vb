@@ -139,4 +139,277 @@ Partial Public Class MainForm
 
 #End Region
 
+#Region "メソッド"
+
+    ''' <summary>
+    ''' Loads the six font families, fills the 6-key chords and sets the editor from the settings.
+    ''' </summary>
+    Private Sub initForm()
+        Me.Text = APP_NAME
+
+        ' Installed families first; a family that is not installed comes from its .ttf beside the
+        ' program.
+        Dim strFontNames() As String = {"QUABETO-Prop", "QUABETO-Mono", "QUABETO-Braille", _
+                                        "QUABETO-Pseudo", "QUABETO-Braille0", "QUABETO-Pseudo0"}
+        _dicFontFamily.Clear()
+        For Each family As FontFamily In New System.Drawing.Text.InstalledFontCollection().Families
+            If Array.IndexOf(strFontNames, family.Name) >= 0 Then _dicFontFamily(family.Name) = family
+        Next
+        For Each strFontName As String In strFontNames
+            Dim strFontPath As String = IO.Path.Combine(Application.StartupPath, strFontName & ".ttf")
+            If Not _dicFontFamily.ContainsKey(strFontName) AndAlso IO.File.Exists(strFontPath) Then
+                _pfc.AddFontFile(strFontPath)
+                For Each family As FontFamily In _pfc.Families
+                    If family.Name = strFontName Then _dicFontFamily(strFontName) = family
+                Next
+            End If
+        Next
+
+        ' NABCC braille: each cell is its character followed by its dots (F=1, D=2, S=3, J=4,
+        ' K=5, L=6).
+        Dim intDotKeys() As Integer = {0, KeyList.F, KeyList.D, KeyList.S, KeyList.J, KeyList.K, KeyList.L}
+        Const CELLS As String = "A1 B12 C14 D145 E15 F124 G1245 H125 I24 J245 K13 L123 M134 N1345 O135 " & _
+            "P1234 Q12345 R1235 S234 T2345 U136 V1236 W2456 X1346 Y13456 Z1356 12 223 325 4256 526 " & _
+            "6235 72356 8236 935 0356 !2346 ""5 #3456 $1246 %146 &12346 '3 (12356 )23456 *16 +346 " & _
+            ",6 -36 .46 /34 :156 ;56 <126 =123456 >345 ?1456 @4 [246 \1256 ]12456 ^45 _456"
+        For Each strCell As String In CELLS.Split(" "c)
+            Dim intKeys As Integer = 0
+            For Each chrDot As Char In strCell.Substring(1)
+                intKeys = intKeys Or intDotKeys(AscW(chrDot) - AscW("0"c))
+            Next
+            _dicMultiKey(intKeys) = strCell.Substring(0, 1)
+        Next
+
+        cmbFontSize.SelectedItem = CInt(My.Settings.tyFontSize).ToString
+        If _dicFontFamily.ContainsKey("QUABETO-Prop") Then
+            Azuki.Font = New Font(_dicFontFamily("QUABETO-Prop"), getFontSize(), FontStyle.Regular)
+        End If
+        displayFontName2Form()
+        RightMargin.Visible = (My.Settings.tyColWidth <> 0)
+        RightMargin.Left = CInt(My.Settings.tyColWidthPix)
+    End Sub
+
+    ''' <summary>
+    ''' Puts the file's text into the editor and remembers the file as the current one.
+    ''' </summary>
+    Private Sub LoadFile(ByVal strFilePath As String)
+        Azuki.Document.Text = IO.File.ReadAllText(strFilePath, System.Text.Encoding.UTF8)
+        _strFileName = strFilePath
+        Me.Text = APP_NAME & " - " & strFilePath
+    End Sub
+
+    ''' <summary>
+    ''' Shows the editor's font in the radio buttons and the size list, and keeps its size.
+    ''' </summary>
+    Private Sub displayFontName2Form()
+        Dim strName As String = Azuki.Font.Name
+        rdbLao.Checked = (strName = "QUABETO-Prop")
+        rdbLaoMono.Checked = (strName = "QUABETO-Mono")
+        rdbBraille.Checked = (strName = "QUABETO-Braille")
+        rdbPseudo.Checked = (strName = "QUABETO-Pseudo")
+        rdbBraille0.Checked = (strName = "QUABETO-Braille0")
+        rdbPseudo0.Checked = (strName = "QUABETO-Pseudo0")
+        cmbFontSize.SelectedItem = CInt(Azuki.Font.Size).ToString
+        My.Settings.tyFontSize = Azuki.Font.Size
+    End Sub
+
+    ''' <summary>
+    ''' The size chosen in the size list, or the kept size when none is chosen.
+    ''' </summary>
+    Private Function getFontSize() As Integer
+        Dim intSize As Integer = 0
+        If Integer.TryParse(cmbFontSize.Text, intSize) Then Return intSize
+        Return CInt(My.Settings.tyFontSize)
+    End Function
+
+    ''' <summary>
+    ''' The name, or when that file exists, the name with the first number that makes it new
+    ''' inserted before the extension: "a.xbrl" becomes "a(1).xbrl".
+    ''' </summary>
+    Private Function ifFileExistsInsertNumber(ByVal strFileName As String) As String
+        Dim strResult As String = strFileName
+        Dim intNumber As Integer = 1
+        While IO.File.Exists(strResult)
+            strResult = IO.Path.Combine(IO.Path.GetDirectoryName(strFileName), _
+                IO.Path.GetFileNameWithoutExtension(strFileName) & "(" & intNumber & ")" & IO.Path.GetExtension(strFileName))
+            intNumber += 1
+        End While
+        Return strResult
+    End Function
+
+    ''' <summary>
+    ''' Inserts the character of a Special Chrs menu item: 0-9 ⓪…⑨, 10 ◆, 11 the syllable mark,
+    ''' 12-15 the Lao tone marks, 16 and 17 the braces.
+    ''' </summary>
+    Private Sub tySpecialChrs(ByVal intIndex As Integer)
+        Dim strChars() As String = {"⓪", "①", "②", "③", "④", "⑤", "⑥", "⑦", "⑧", "⑨", "◆", _
+                                    LAO_SEPARATOR.Replace("\", ""), ChrW(&HEC8), ChrW(&HEC9), ChrW(&HECA), ChrW(&HECB), "{", "}"}
+        insertCharAtCaret(strChars(intIndex))
+    End Sub
+
+    ''' <summary>
+    ''' Inserts at the caret of the ReplaceForm text box that opened the character menu, or else of
+    ''' the editor.
+    ''' </summary>
+    Private Sub insertCharAtCaret(ByVal strChar As String)
+        Dim txtSource As TextBox = TryCast(_controlContextSource, TextBox)
+        If txtSource IsNot Nothing AndAlso _controlContextSource IsNot Azuki AndAlso Not txtSource.IsDisposed Then
+            txtSource.SelectedText = strChar
+            Return
+        End If
+        Dim intBegin As Integer = 0
+        Dim intEnd As Integer = 0
+        Azuki.Document.GetSelection(intBegin, intEnd)
+        Azuki.Document.Replace(strChar, intBegin, intEnd)
+        Azuki.ScrollToCaret()
+    End Sub
+
+    ''' <summary>
+    ''' Selects the next match after the selection; False when there is none.
+    ''' </summary>
+    Private Function searchNext(ByVal context As SearchContext) As Boolean
+        Dim intBegin As Integer = 0
+        Dim intEnd As Integer = 0
+        Azuki.Document.GetSelection(intBegin, intEnd)
+        Dim result As SearchResult
+        If context.IsUseRegex Then
+            result = Azuki.Document.FindNext(context.Regex, intEnd, Azuki.Document.Length)
+        Else
+            result = Azuki.Document.FindNext(context.TextPattern, intEnd, Azuki.Document.Length)
+        End If
+        Return selectSearchResult(result)
+    End Function
+
+    ''' <summary>
+    ''' Selects the last match before the selection; False when there is none.
+    ''' </summary>
+    Private Function searchPrev(ByVal context As SearchContext) As Boolean
+        Dim intBegin As Integer = 0
+        Dim intEnd As Integer = 0
+        Azuki.Document.GetSelection(intBegin, intEnd)
+        Dim result As SearchResult
+        If context.IsUseRegex Then
+            result = Azuki.Document.FindPrev(context.Regex, 0, intBegin)
+        Else
+            result = Azuki.Document.FindPrev(context.TextPattern, 0, intBegin)
+        End If
+        Return selectSearchResult(result)
+    End Function
+
+    Private Function selectSearchResult(ByVal result As SearchResult) As Boolean
+        If result Is Nothing Then Return False
+        Azuki.Document.SetSelection(result.Begin, result.End)
+        Azuki.ScrollToCaret()
+        Return True
+    End Function
+
+    Private Sub showFindDialog(Optional ByVal isUsingShortCutKey As Boolean = False)
+        showSearchDialog(isUsingShortCutKey, "Find →   [Ctrl+F]", False, False)
+    End Sub
+
+    Private Sub showFindBDialog(Optional ByVal isUsingShortCutKey As Boolean = False)
+        showSearchDialog(isUsingShortCutKey, "← Find", False, True)
+    End Sub
+
+    Private Sub showReplaceDialog(Optional ByVal isUsingShortCutKey As Boolean = False)
+        showSearchDialog(isUsingShortCutKey, "Replace   [Ctrl+R]", True, False)
+    End Sub
+
+    ''' <summary>
+    ''' ReplaceForm as a find or replace dialog. Find searches forward, or backward when asked or
+    ''' with Shift held on OK; Search X₁|X₂ finds two texts typed apart as neighbouring syllables.
+    ''' Replace replaces over the selection, or the whole text when nothing is selected.
+    ''' </summary>
+    Private Sub showSearchDialog(ByVal isUsingShortCutKey As Boolean, ByVal strTitle As String, _
+                                 ByVal isReplace As Boolean, ByVal isBackward As Boolean)
+        Dim intBegin As Integer = 0
+        Dim intEnd As Integer = 0
+        Azuki.Document.GetSelection(intBegin, intEnd)
+
+        Using dialog As New ReplaceForm
+            dialog.Text = strTitle
+            If isUsingShortCutKey Then
+                dialog.StartPosition = FormStartPosition.CenterParent
+            Else
+                dialog.StartPosition = FormStartPosition.Manual
+                dialog.DesktopLocation = getLocationForDialog(dialog.Size.Width, dialog.Size.Height)
+            End If
+            dialog.txtFrom.Text = If(intBegin < intEnd, Azuki.Document.GetTextInRange(intBegin, intEnd), _searchContext.TextPattern)
+            dialog.lblTo.Visible = isReplace
+            dialog.txtTo.Visible = isReplace
+            dialog.btnSearchSpecial.Visible = Not isReplace
+
+            Dim result As DialogResult = dialog.ShowDialog(Me)
+            If result = Windows.Forms.DialogResult.OK AndAlso isReplace Then
+                tySpecialEdit(dialog.txtFrom.Text, dialog.txtTo.Text)
+            ElseIf result = Windows.Forms.DialogResult.OK Or result = Windows.Forms.DialogResult.Yes Then
+                Dim strPattern As String = dialog.txtFrom.Text
+                If result = Windows.Forms.DialogResult.Yes Then
+                    strPattern = String.Join(LAO_SEPARATOR.Replace("\", ""), _
+                        strPattern.Split(New Char() {" "c, "|"c}, StringSplitOptions.RemoveEmptyEntries))
+                End If
+                _searchContext.IsUseRegex = False
+                _searchContext.TextPattern = strPattern
+                Dim isFound As Boolean
+                If isBackward Or dialog.IsShiftKeyDown Then
+                    isFound = searchPrev(_searchContext)
+                Else
+                    isFound = searchNext(_searchContext)
+                End If
+                If Not isFound Then
+                    CommonMessageBox.ShowWarning("Search word was not found.")
+                End If
+            End If
+        End Using
+        Azuki.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Screen position for a dialog of the given size, centred over the editor.
+    ''' </summary>
+    Private Function getLocationForDialog(ByVal intWidth As Integer, ByVal intHeight As Integer) As Point
+        Dim pt As Point = Azuki.PointToScreen(Point.Empty)
+        Return New Point(pt.X + (Azuki.Width - intWidth) \ 2, pt.Y + (Azuki.Height - intHeight) \ 2)
+    End Function
+
+    Private Function isAzukiUsingSyllableSeparator() As Boolean
+        Return Azuki.Text.Contains(LAO_SEPARATOR.Replace("\", ""))
+    End Function
+
+    ''' <summary>
+    ''' Wraps the selected lines to the width and puts them in place; returns how many lines are
+    ''' still wider than the width, syllable marks not counted.
+    ''' </summary>
+    Private Function executePartConvertAndDisplayByCr(ByVal intWidth As Integer) As Integer
+        Dim intBegin As Integer = 0
+        Dim intEnd As Integer = 0
+        Azuki.Document.GetSelection(intBegin, intEnd)
+        Dim sbTarget As New System.Text.StringBuilder(Azuki.Document.GetTextInRange(intBegin, intEnd))
+        Dim strResult As String = CommonLao2TenjiUtility.ConvertSyllabledLao2Cr(sbTarget, intWidth, LAO_SEPARATOR).ToString
+        ' The selection ends with a line end, which the wrapped lines keep.
+        Azuki.Document.Replace(strResult & vbCrLf, intBegin, intEnd)
+
+        Dim intOverWidth As Integer = 0
+        For Each strLine As String In Split(strResult, vbCrLf)
+            If strLine.Replace(LAO_SEPARATOR.Replace("\", ""), "").Length > intWidth Then intOverWidth += 1
+        Next
+        Return intOverWidth
+    End Function
+
+    ''' <summary>
+    ''' Prints the text from the print position in the editor's font within the margins, one page
+    ''' a call, until the text is done.
+    ''' </summary>
+    Private Sub pDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+        Dim strRest As String = _printingText.Substring(_printingPosition)
+        Dim intChars As Integer = 0
+        Dim intLines As Integer = 0
+        e.Graphics.MeasureString(strRest, Azuki.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, intChars, intLines)
+        e.Graphics.DrawString(strRest.Substring(0, intChars), Azuki.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        _printingPosition += intChars
+        e.HasMorePages = (intChars > 0 AndAlso _printingPosition < _printingText.Length)
+    End Sub
+
+#End Region
+
 End Class
