@@ -66,94 +66,7 @@ Partial Public Class MainForm
                 LoadFile(strFilePath)
                 _strFileName = strFileName
 
-                displayFontName2Form() ' 新しいフォント名をフォームコントロールへの表示 (Set を含む)
-                If IsTranslatedToBraille Then
-                    ' A missing "QUABETO-Braille" key throws KeyNotFoundException. The Catch
-                    ' below reports it.
-                    Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Braille"), _
-                                             getFontSize(), FontStyle.Regular)
-                    Me.rdbLao.Checked = False
-                    Me.rdbLaoMono.Checked = False
-                    Me.rdbBraille.Checked = True
-                    Me.rdbPseudo.Checked = False
-                    Me.rdbBraille0.Checked = False
-                    Me.rdbPseudo0.Checked = False
-                End If
-                btnInsertSyllableSeparator.Enabled = (Not IsTranslatedToBraille)
-                btnExecuteReplace.Enabled = (Not IsTranslatedToBraille)
-
-                ' These extension checks are case-sensitive and run in order, so a later match
-                ' overwrites the labels set by the property above. With an empty name none of them
-                ' match, and lblExt keeps its earlier text.
-                If IO.Path.GetExtension(_strFileName) = ".xtxt" Then
-                    Me.lblExt.Text = ".xtxt"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Syllable Breaked Lao File"
-                End If
-
-                If IO.Path.GetExtension(_strFileName) = ".xbrl" Then
-                    Me.lblExt.Text = ".xbrl"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Translated Braille File"
-                End If
-
-                If IO.Path.GetExtension(_strFileName) = ".hbrl" Then
-                    Me.lblExt.Text = ".hbrl"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Non Syllable Braille File"
-                End If
-
-                If IO.Path.GetExtension(_strFileName) = ".wbrl" Then
-                    Me.lblExt.Text = ".wbrl"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Wordwraped Braille File"
-                End If
-
-                If IO.Path.GetExtension(_strFileName) = ".brl" Then
-                    Me.lblExt.Text = ".brl"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Finalized Braille File"
-                End If
-
-                If IO.Path.GetExtension(_strFileName) = ".txt" Then
-                    Me.lblExt.Text = ".txt"
-                    Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
-                    ComboFileType.Text = " Suorce Lao File"
-                End If
-
-                ' This final branch decides the font and mode, overriding the block above.
-                ' Anything other than .txt or .xtxt gets the braille font and disables the
-                ' Lao-only buttons.
-                If Me.lblExt.Text = ".txt" Or _
-                    Me.lblExt.Text = ".xtxt" Then
-                    ' This branch only ever clears the flag; the braille branch leaves it as it
-                    ' was.
-                    _isTranslatedToBraille = False
-                    Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Prop"), _
-                                             getFontSize(), FontStyle.Regular)
-                    Me.rdbLao.Checked = True
-                    Me.rdbLaoMono.Checked = False
-                    Me.rdbBraille.Checked = False
-                    Me.rdbPseudo.Checked = False
-                    Me.rdbBraille0.Checked = False
-                    Me.rdbPseudo0.Checked = False
-
-                    Me.btnInsertSyllableSeparator.Enabled = True
-                    Me.btnExecuteReplace.Enabled = True
-
-                Else
-                    Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Braille"), _
-                                             getFontSize(), FontStyle.Regular)
-                    Me.rdbLao.Checked = False
-                    Me.rdbLaoMono.Checked = False
-                    Me.rdbBraille.Checked = True
-                    Me.rdbPseudo.Checked = False
-                    Me.rdbBraille0.Checked = False
-                    Me.rdbPseudo0.Checked = False
-
-                    Me.btnInsertSyllableSeparator.Enabled = False
-                    Me.btnExecuteReplace.Enabled = False
-                End If
+                setFileTypeFromName()
             End If
         Catch ex As Exception
             ' Errors are only reported. The refresh and page-lines setup below still run.
@@ -167,6 +80,101 @@ Partial Public Class MainForm
         Me.Azuki.PageLines = My.Settings.tyLinesPerPage
         Me.Azuki.Refresh()
 
+    End Sub
+
+    ''' <summary>
+    ''' Takes the file type from the remembered name's extension: the type labels and combo, the
+    ''' font, and whether the Lao-only buttons are enabled.
+    ''' </summary>
+    Private Sub setFileTypeFromName()
+        displayFontName2Form() ' 新しいフォント名をフォームコントロールへの表示 (Set を含む)
+        If IsTranslatedToBraille Then
+            ' A missing "QUABETO-Braille" key throws KeyNotFoundException. The Catch
+            ' below reports it.
+            Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Braille"), _
+                                     getFontSize(), FontStyle.Regular)
+            Me.rdbLao.Checked = False
+            Me.rdbLaoMono.Checked = False
+            Me.rdbBraille.Checked = True
+            Me.rdbPseudo.Checked = False
+            Me.rdbBraille0.Checked = False
+            Me.rdbPseudo0.Checked = False
+        End If
+        btnInsertSyllableSeparator.Enabled = (Not IsTranslatedToBraille)
+        btnExecuteReplace.Enabled = (Not IsTranslatedToBraille)
+
+        ' These extension checks are case-sensitive and run in order, so a later match
+        ' overwrites the labels set by the property above. With an empty name none of them
+        ' match, and lblExt keeps its earlier text.
+        If IO.Path.GetExtension(_strFileName) = ".xtxt" Then
+            Me.lblExt.Text = ".xtxt"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Syllable Breaked Lao File"
+        End If
+
+        If IO.Path.GetExtension(_strFileName) = ".xbrl" Then
+            Me.lblExt.Text = ".xbrl"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Translated Braille File"
+        End If
+
+        If IO.Path.GetExtension(_strFileName) = ".hbrl" Then
+            Me.lblExt.Text = ".hbrl"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Non Syllable Braille File"
+        End If
+
+        If IO.Path.GetExtension(_strFileName) = ".wbrl" Then
+            Me.lblExt.Text = ".wbrl"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Wordwraped Braille File"
+        End If
+
+        If IO.Path.GetExtension(_strFileName) = ".brl" Then
+            Me.lblExt.Text = ".brl"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Finalized Braille File"
+        End If
+
+        If IO.Path.GetExtension(_strFileName) = ".txt" Then
+            Me.lblExt.Text = ".txt"
+            Me.lblExt2.Text = "(*" & Me.lblExt.Text & " )"
+            ComboFileType.Text = " Suorce Lao File"
+        End If
+
+        ' This final branch decides the font and mode, overriding the block above.
+        ' Anything other than .txt or .xtxt gets the braille font and disables the
+        ' Lao-only buttons.
+        If Me.lblExt.Text = ".txt" Or _
+            Me.lblExt.Text = ".xtxt" Then
+            ' This branch only ever clears the flag; the braille branch leaves it as it
+            ' was.
+            _isTranslatedToBraille = False
+            Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Prop"), _
+                                     getFontSize(), FontStyle.Regular)
+            Me.rdbLao.Checked = True
+            Me.rdbLaoMono.Checked = False
+            Me.rdbBraille.Checked = False
+            Me.rdbPseudo.Checked = False
+            Me.rdbBraille0.Checked = False
+            Me.rdbPseudo0.Checked = False
+
+            Me.btnInsertSyllableSeparator.Enabled = True
+            Me.btnExecuteReplace.Enabled = True
+
+        Else
+            Me.Azuki.Font = New Font(Me._dicFontFamily("QUABETO-Braille"), _
+                                     getFontSize(), FontStyle.Regular)
+            Me.rdbLao.Checked = False
+            Me.rdbLaoMono.Checked = False
+            Me.rdbBraille.Checked = True
+            Me.rdbPseudo.Checked = False
+            Me.rdbBraille0.Checked = False
+            Me.rdbPseudo0.Checked = False
+
+            Me.btnInsertSyllableSeparator.Enabled = False
+            Me.btnExecuteReplace.Enabled = False
+        End If
     End Sub
 
 End Class

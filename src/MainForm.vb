@@ -139,6 +139,62 @@ Partial Public Class MainForm
 
 #End Region
 
+#Region "イベント"
+
+    Private Sub MainForm_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        Azuki.Focus()
+        Azuki.ScrollToCaret()
+    End Sub
+
+    Private Sub btnLoadFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLoadFile.Click
+        Try
+            With Me.OpenFileDialog
+                .RestoreDirectory = True
+                .Filter = "Lao and Braille Files|*.txt;*.xtxt;*.xbrl;*.hbrl;*.wbrl;*.brl|All Files (*.*)|*.*"
+                If .ShowDialog() = DialogResult.OK Then
+                    LoadFile(.FileName)
+                    _isTranslatedToBraille = False
+                    setFileTypeFromName()
+                End If
+            End With
+        Catch ex As Exception
+            CommonMessageBox.ShowError(ex.Message)
+        End Try
+        tyRefresh()
+    End Sub
+
+    ''' <summary>
+    ''' Saves under the type shown in the combo, as UTF-8 without the zero-width space, and keeps
+    ''' the caret and selection where they were.
+    ''' </summary>
+    Private Sub btnSaveFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveFile.Click
+        Dim intAnchor As Integer = Azuki.Document.AnchorIndex
+        Dim intCaret As Integer = Azuki.Document.CaretIndex
+        Try
+            With Me.SaveFileDialog
+                .RestoreDirectory = True
+                .Filter = ComboFileType.Text.Trim() & " " & lblExt2.Text & "|*" & lblExt.Text
+                .DefaultExt = lblExt.Text.TrimStart("."c)
+                .FileName = ""
+                If _strFileName <> "" Then
+                    .InitialDirectory = IO.Path.GetDirectoryName(IO.Path.GetFullPath(_strFileName))
+                    .FileName = IO.Path.ChangeExtension(IO.Path.GetFileName(_strFileName), lblExt.Text)
+                End If
+                If .ShowDialog() = DialogResult.OK Then
+                    IO.File.WriteAllText(.FileName, Azuki.Text.Replace(ChrW(&H200B), ""), New System.Text.UTF8Encoding(False))
+                    _strFileName = .FileName
+                    Me.Text = APP_NAME & " - " & .FileName
+                End If
+            End With
+        Catch ex As Exception
+            CommonMessageBox.ShowError(ex.Message)
+        End Try
+        Azuki.Document.SetSelection(intAnchor, intCaret)
+        Azuki.ScrollToCaret()
+    End Sub
+
+#End Region
+
 #Region "メソッド"
 
     ''' <summary>

@@ -37,7 +37,12 @@ Module Ui
                 seen.Add(dialog)
                 Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 messages.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
-                If pending.Count > 0 Then pending.Dequeue()(dialog) Else dialog.Close()
+                Try
+                    If pending.Count > 0 Then pending.Dequeue()(dialog) Else dialog.Close()
+                Catch ex As Exception
+                    messages.Add("answer failed: " & ex.Message)
+                    dialog.Close()
+                End Try
             End Sub
         timer.Start()
         Try
@@ -59,7 +64,7 @@ Module Ui
         Return Sub(dialog)
                    Dim label As Label = AllControls(dialog).OfType(Of Label)().First(Function(l) l.Text = "File name:")
                    AllControls(dialog).OfType(Of ComboBox)().OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First().Text = path
-                   Press(dialog.Text)(dialog)
+                   Press(If(dialog.Text = "Open", "Open", "Save"))(dialog)
                End Sub
     End Function
 
