@@ -53,6 +53,8 @@ Namespace Sgry.Azuki.WinForms
             HideSelection = False
             MaxLength = Integer.MaxValue
             ScrollBars = ScrollBars.Vertical
+            ' No TextBox menu of its own: the program's ContextMenuStrip is the menu.
+            ContextMenu = Nothing
             Document = New Document()
         End Sub
 
