@@ -54,13 +54,13 @@ Public Class BrailleForm
 
     'ファミリー名をキーにする、
     '第 1 要素にファミリー名、第 2 要素にファイル名を納める
-    dicFontFamilyName.Add("TN-Prop", New String() {"TN-Prop", "TN-Prop.ttf"})
-    dicFontFamilyName.Add("TN-Mono", New String() {"TN-Mono", "TN-Mono.ttf"})
-    dicFontFamilyName.Add("TN-Braille", New String() {"TN-Braille", "TN-Braille.ttf"})
+    dicFontFamilyName.Add("QUABETO-Prop", New String() {"QUABETO-Prop", "QUABETO-Prop.ttf"})
+    dicFontFamilyName.Add("QUABETO-Mono", New String() {"QUABETO-Mono", "QUABETO-Mono.ttf"})
+    dicFontFamilyName.Add("QUABETO-Braille", New String() {"QUABETO-Braille", "QUABETO-Braille.ttf"})
     'オルタネートフォントを追加
-    dicFontFamilyName.Add("TN-Pseudo", New String() {"TN-Pseudo", "TN-Pseudo.ttf"})
-    dicFontFamilyName.Add("TN-Braille0", New String() {"TN-Braille0", "TN-Braille0.ttf"})
-    dicFontFamilyName.Add("TN-Pseudo0", New String() {"TN-Pseudo0", "TN-Pseudo0.ttf"})
+    dicFontFamilyName.Add("QUABETO-Pseudo", New String() {"QUABETO-Pseudo", "QUABETO-Pseudo.ttf"})
+    dicFontFamilyName.Add("QUABETO-Braille0", New String() {"QUABETO-Braille0", "QUABETO-Braille0.ttf"})
+    dicFontFamilyName.Add("QUABETO-Pseudo0", New String() {"QUABETO-Pseudo0", "QUABETO-Pseudo0.ttf"})
 
     Dim strFontFamily As String = ""
     Dim strItem As String() = Nothing
@@ -101,17 +101,17 @@ Public Class BrailleForm
 
     ' Any other current font, such as the designer's default, is left unchanged. A target family
     ' found neither installed nor as a file makes the lookup throw.
-    If Azuki.Font.Name = "TN-Braille" Then
+    If Azuki.Font.Name = "QUABETO-Braille" Then
       'Braill → 英数(プロポーショナル)
-      Azuki.Font = New Font(_dicFontFamily("TN-Mono"), My.Settings.tyFontSize)
+      Azuki.Font = New Font(_dicFontFamily("QUABETO-Mono"), My.Settings.tyFontSize)
 
-    ElseIf Azuki.Font.Name = "TN-Mono" Then
+    ElseIf Azuki.Font.Name = "QUABETO-Mono" Then
       '英数(プロポーショナル) → オルタネート
-      Azuki.Font = New Font(_dicFontFamily("TN-Pseudo"), My.Settings.tyFontSize)
+      Azuki.Font = New Font(_dicFontFamily("QUABETO-Pseudo"), My.Settings.tyFontSize)
 
-    ElseIf Azuki.Font.Name = "TN-Pseudo" Then
+    ElseIf Azuki.Font.Name = "QUABETO-Pseudo" Then
       'オルタネート → Braill…
-      Azuki.Font = New Font(_dicFontFamily("TN-Braille"), My.Settings.tyFontSize)
+      Azuki.Font = New Font(_dicFontFamily("QUABETO-Braille"), My.Settings.tyFontSize)
 
     End If
   End Sub

@@ -193,6 +193,118 @@ Partial Public Class MainForm
         Azuki.ScrollToCaret()
     End Sub
 
+    ''' <summary>
+    ''' (1) Syllable Check: marks the syllables of the selection, or of the whole text when nothing
+    ''' is selected. Syllables that cannot be split are counted and the first is selected.
+    ''' </summary>
+    Private Sub btnInsertSyllableSeparator_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsertSyllableSeparator.Click
+        Try
+            Dim intBegin As Integer = 0
+            Dim intEnd As Integer = 0
+            Azuki.Document.GetSelection(intBegin, intEnd)
+            If intBegin = intEnd Then
+                intBegin = 0
+                intEnd = Azuki.Document.Length
+            End If
+            Dim dicErrors As New Dictionary(Of Integer, String)
+            Dim strMarked As String = CommonLao2TenjiUtility.InsertSyllableMark( _
+                New System.Text.StringBuilder(Azuki.Document.GetTextInRange(intBegin, intEnd)), LAO_SEPARATOR, dicErrors).ToString
+            Azuki.Document.Replace(strMarked, intBegin, intEnd)
+            lblExt.Text = ".xtxt"
+            lblExt2.Text = "(*" + lblExt.Text + " )"
+            ComboFileType.Text = " Syllable Breaked Lao File"
+
+            If dicErrors.Count > 0 Then
+                Dim strFirst As String = dicErrors(dicErrors.Keys.Min())
+                Dim result As SearchResult = Azuki.Document.FindNext(strFirst, intBegin, intBegin + strMarked.Length)
+                If result IsNot Nothing Then selectSearchResult(result)
+                CommonMessageBox.ShowError("Syllable Check" & vbCrLf & "Failed." & vbCrLf & _
+                                           dicErrors.Count.ToString & " Errors. (" & strFirst & ")")
+            End If
+        Catch ex As Exception
+            CommonMessageBox.ShowError(ex.Message)
+        End Try
+        Azuki.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Hide turns every syllable mark into a zero-width space; Un-Hide turns them back.
+    ''' </summary>
+    Private Sub chkHideSyllableSeparator_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHideSyllableSeparator.CheckedChanged
+        Dim intAnchor As Integer = Azuki.Document.AnchorIndex
+        Dim intCaret As Integer = Azuki.Document.CaretIndex
+        Dim strMark As String = LAO_SEPARATOR.Replace("\", "")
+        If chkHideSyllableSeparator.Checked Then
+            Azuki.Document.Text = Azuki.Document.Text.Replace(strMark, ChrW(&H200B))
+        Else
+            Azuki.Document.Text = Azuki.Document.Text.Replace(ChrW(&H200B), strMark)
+        End If
+        Azuki.Document.SetSelection(intAnchor, intCaret)
+        Azuki.ScrollToCaret()
+        Azuki.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' (2) Translate: the syllable-marked Lao text becomes braille in the braille font.
+    ''' </summary>
+    Private Sub btnExecuteReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecuteReplace.Click
+        Try
+            If Not isAzukiUsingSyllableSeparator() Then
+                CommonMessageBox.ShowError("Failed." & vbCrLf & """Lao Syllable Mark"" Required.")
+                Azuki.Focus()
+                Exit Sub
+            End If
+            Dim strBraille As String = CommonLao2TenjiUtility.ConvertSyllabledLao2Tenji( _
+                New System.Text.StringBuilder(Azuki.Document.Text), LAO_SEPARATOR).ToString
+            Azuki.Document.Replace(strBraille, 0, Azuki.Document.Length)
+            Azuki.Document.SetSelection(0, 0)
+            _isTranslatedToBraille = True
+            lblExt.Text = ".xbrl"
+            lblExt2.Text = "(*" + lblExt.Text + " )"
+            ComboFileType.Text = " Translated Braille File"
+            Azuki.Font = New Font(_dicFontFamily("QUABETO-Braille"), getFontSize(), FontStyle.Regular)
+            displayFontName2Form()
+            btnInsertSyllableSeparator.Enabled = False
+            btnExecuteReplace.Enabled = False
+        Catch ex As Exception
+            CommonMessageBox.ShowError(ex.Message)
+        End Try
+        tyRefresh()
+    End Sub
+
+    ''' <summary>
+    ''' Translate Selection: shows the braille of the selection in a BrailleForm; the editor's text
+    ''' stays as it is. A selection without syllable marks is marked first.
+    ''' </summary>
+    Private Sub cmsShowSelectedText2Braille_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsShowSelectedText2Braille.Click
+        Try
+            Dim intBegin As Integer = 0
+            Dim intEnd As Integer = 0
+            Azuki.Document.GetSelection(intBegin, intEnd)
+            Dim sbTarget As New System.Text.StringBuilder(Azuki.Document.GetTextInRange(intBegin, intEnd))
+            If Not sbTarget.ToString.Contains(LAO_SEPARATOR.Replace("\", "")) Then
+                sbTarget = CommonLao2TenjiUtility.InsertSyllableMark(sbTarget, LAO_SEPARATOR, New Dictionary(Of Integer, String))
+            End If
+            Dim frm As New BrailleForm
+            frm.FontDictionary = _dicFontFamily
+            frm.FontSize = getFontSize()
+            frm.Azuki.Font = New Font(_dicFontFamily("QUABETO-Braille"), getFontSize(), FontStyle.Regular)
+            frm.Azuki.Text = CommonLao2TenjiUtility.ConvertSyllabledLao2Tenji(sbTarget, LAO_SEPARATOR).ToString
+            frm.Location = getLocationForDialog(frm.Width, frm.Height)
+            frm.Show(Me)
+        Catch ex As Exception
+            CommonMessageBox.ShowError(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Auto correct Lao vowel sign Am: ໍ followed by າ becomes ຳ as it is typed.
+    ''' </summary>
+    Private Sub Azuki_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Azuki.TextChanged
+        Dim intIndex As Integer = Azuki.Text.IndexOf("ໍາ", StringComparison.Ordinal)
+        If intIndex >= 0 Then Azuki.Document.Replace("ຳ", intIndex, intIndex + 2)
+    End Sub
+
 #End Region
 
 #Region "メソッド"

@@ -17,7 +17,7 @@ Module Runner
             For Each method As MethodInfo In type.GetMethods()
                 If method.GetCustomAttributes(GetType(FactAttribute), False).Length = 0 OrElse _
                    (args.Length > 0 AndAlso Not args.Any(Function(name) method.Name.Contains(name))) Then Continue For
-                Global.TN_Editor.My.MySettings.Default.Reset()
+                Settings.Reset()
                 Try
                     method.Invoke(Activator.CreateInstance(type), Nothing)
                     passed += 1

@@ -6,6 +6,12 @@ Imports System.Reflection
 ''' </summary>
 Module Ui
 
+    ReadOnly Property Settings As Global.TN_Editor.My.MySettings
+        Get
+            Return Global.TN_Editor.My.MySettings.Default
+        End Get
+    End Property
+
     Function OpenMainForm() As MainForm
         Dim form As New MainForm
         form.Show()
