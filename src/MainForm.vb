@@ -305,6 +305,70 @@ Partial Public Class MainForm
         If intIndex >= 0 Then Azuki.Document.Replace("ຳ", intIndex, intIndex + 2)
     End Sub
 
+    Private Sub rdbLao_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbLao.Click
+        setEditorFont("QUABETO-Prop")
+    End Sub
+
+    Private Sub rdbLaoMono_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbLaoMono.Click
+        setEditorFont("QUABETO-Mono")
+    End Sub
+
+    Private Sub rdbBraille_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbBraille.Click
+        setEditorFont("QUABETO-Braille")
+    End Sub
+
+    Private Sub rdbPseudo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbPseudo.Click
+        setEditorFont("QUABETO-Pseudo")
+    End Sub
+
+    Private Sub rdbBraille0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbBraille0.Click
+        setEditorFont("QUABETO-Braille0")
+    End Sub
+
+    Private Sub rdbPseudo0_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdbPseudo0.Click
+        setEditorFont("QUABETO-Pseudo0")
+    End Sub
+
+    ''' <summary>
+    ''' Other: any font from the font dialog, starting from the editor's.
+    ''' </summary>
+    Private Sub btnFontChange_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFontChange.Click
+        Using dialog As New FontDialog
+            dialog.Font = Azuki.Font
+            If dialog.ShowDialog(Me) = DialogResult.OK Then
+                Azuki.Font = dialog.Font
+                displayFontName2Form()
+            End If
+        End Using
+        Azuki.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The editor's font at the chosen size, kept for the next window; the right margin marker
+    ''' follows.
+    ''' </summary>
+    Private Sub cmbFontSize_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFontSize.SelectedIndexChanged
+        Azuki.Font = New Font(Azuki.Font.FontFamily, getFontSize(), Azuki.Font.Style)
+        My.Settings.tyFontSize = getFontSize()
+        My.Settings.Save()
+        If RightMargin.Visible Then
+            tySetColWidth()
+            RightMargin.Left = CInt(My.Settings.tyColWidthPix)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Show Page Separator: a line under every page's last line, or none.
+    ''' </summary>
+    Private Sub cmsShowSeparatorOnLineNumber_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsShowSeparatorOnLineNumber.Click
+        If Azuki.PageLines = 0 Then
+            Azuki.PageLines = CInt(My.Settings.tyLinesPerPage)
+        Else
+            Azuki.PageLines = 0
+        End If
+        Azuki.Refresh()
+    End Sub
+
 #End Region
 
 #Region "メソッド"
@@ -379,6 +443,15 @@ Partial Public Class MainForm
         rdbPseudo0.Checked = (strName = "QUABETO-Pseudo0")
         cmbFontSize.SelectedItem = CInt(Azuki.Font.Size).ToString
         My.Settings.tyFontSize = Azuki.Font.Size
+    End Sub
+
+    ''' <summary>
+    ''' Puts the editor in one of the six families at the chosen size.
+    ''' </summary>
+    Private Sub setEditorFont(ByVal strFamily As String)
+        Azuki.Font = New Font(_dicFontFamily(strFamily), getFontSize(), FontStyle.Regular)
+        displayFontName2Form()
+        Azuki.Focus()
     End Sub
 
     ''' <summary>
