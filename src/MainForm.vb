@@ -369,6 +369,107 @@ Partial Public Class MainForm
         Azuki.Refresh()
     End Sub
 
+    ''' <summary>
+    ''' The keys that the buttons and menu items name, and the S D F J K L keys of 6-Key Entry.
+    ''' </summary>
+    Private Sub Azuki_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Azuki.KeyDown
+        ' 6-Key Entry: the keys held together make one braille cell, typed when all are released.
+        Dim intKey As Integer = getSixKey(e.KeyCode)
+        If chkExec6point.Checked AndAlso intKey <> 0 AndAlso Not e.Control AndAlso Not e.Alt Then
+            _ky = _ky Or intKey
+            _kyTmp = _kyTmp Or intKey
+            e.SuppressKeyPress = True
+            Return
+        End If
+
+        e.SuppressKeyPress = True
+        Select Case e.KeyData
+            Case Keys.F1 : btnFile.PerformClick()
+            Case Keys.F2 : btnFindPrev.PerformClick()
+            Case Keys.F3 : btnFindNext.PerformClick()
+            Case Keys.F4 : btnReplace.PerformClick()
+            Case Keys.F5 : btnRefresh.PerformClick()
+            Case Keys.F6 : BtnSpecialEdit.PerformClick()
+            Case Keys.F10 : btnSpecialChrs.PerformClick()
+            Case Keys.Control Or Keys.F : showFindDialog(True)
+            Case Keys.Control Or Keys.R : btnReplace.PerformClick()
+            Case Keys.Control Or Keys.T : cmsShowSelectedText2Braille.PerformClick()
+            Case Keys.Control Or Keys.B : btnInsertSyllableSeparator.PerformClick()
+            Case Keys.Control Or Keys.W : cmsFileAppend.PerformClick()
+            Case Keys.Control Or Keys.N : NewToolStripMenuItem.PerformClick()
+            Case Keys.Control Or Keys.D0 To Keys.Control Or Keys.D9
+                tySpecialChrs(e.KeyCode - Keys.D0)
+            Case Keys.Control Or Keys.Shift Or Keys.D1 To Keys.Control Or Keys.Shift Or Keys.D4
+                tySpecialChrs(e.KeyCode - Keys.D1 + 12)
+            Case Keys.Control Or Keys.Oemcomma, Keys.Control Or Keys.Shift Or Keys.Oemcomma
+                tySpecialChrs(10)
+            Case Keys.Control Or Keys.OemPeriod, Keys.Control Or Keys.Shift Or Keys.OemPeriod
+                insertCharAtCaret(SpecialChars.ThreeDotLeader)
+            Case Keys.Control Or Keys.OemQuotes
+                insertCharAtCaret(SpecialChars.LeftDoubleQuote)
+            Case Keys.Control Or Keys.Shift Or Keys.OemQuotes
+                insertCharAtCaret(SpecialChars.RightDoubleQuote)
+            Case Keys.Control Or Keys.OemPipe, Keys.Control Or Keys.Shift Or Keys.OemPipe
+                tySpecialChrs(11)
+            Case Keys.Control Or Keys.OemOpenBrackets, Keys.Control Or Keys.Shift Or Keys.OemOpenBrackets
+                tySpecialChrs(16)
+            Case Keys.Control Or Keys.OemCloseBrackets, Keys.Control Or Keys.Shift Or Keys.OemCloseBrackets
+                tySpecialChrs(17)
+            Case Else
+                e.SuppressKeyPress = False
+        End Select
+    End Sub
+
+    Private Sub Azuki_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Azuki.KeyUp
+        Dim intKey As Integer = getSixKey(e.KeyCode)
+        If intKey = 0 OrElse _kyTmp = 0 Then Return
+        _ky = _ky And Not intKey
+        If _ky = 0 Then
+            If _dicMultiKey.ContainsKey(_kyTmp) Then insertCharAtCaret(_dicMultiKey(_kyTmp))
+            _kyTmp = 0
+        End If
+    End Sub
+
+    Private Sub chkExec6point_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkExec6point.CheckedChanged
+        _ky = 0
+        _kyTmp = 0
+        Azuki.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' The menu's characters go to the control that opened it: a ReplaceForm text box, or else
+    ''' the editor.
+    ''' </summary>
+    Private Sub ContextMenuStripForChars_Opening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStripForChars.Opening
+        _controlContextSource = ContextMenuStripForChars.SourceControl
+        ' Mono leaves SourceControl empty for a menu shown at a control: it is then the focused box
+        ' of the ReplaceForm open over this form, if any.
+        Dim frmReplace As ReplaceForm = Application.OpenForms.OfType(Of ReplaceForm)().FirstOrDefault()
+        If _controlContextSource Is Nothing AndAlso frmReplace IsNot Nothing Then
+            _controlContextSource = frmReplace.ActiveControl
+        End If
+    End Sub
+
+    Private Sub cmsInsertChar3DotLeader_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsInsertChar3DotLeader.Click
+        insertCharAtCaret(SpecialChars.ThreeDotLeader)
+    End Sub
+
+    Private Sub cmsInsertCharLeftDoubleQuote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsInsertCharLeftDoubleQuote.Click
+        insertCharAtCaret(SpecialChars.LeftDoubleQuote)
+    End Sub
+
+    Private Sub cmsInsertCharRightDoubleQuote_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsInsertCharRightDoubleQuote.Click
+        insertCharAtCaret(SpecialChars.RightDoubleQuote)
+    End Sub
+
+    Private Sub cmsFind_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsFind.Click
+        showFindDialog(False)
+    End Sub
+
+    Private Sub cmsReplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmsReplace.Click
+        showReplaceDialog(False)
+    End Sub
+
 #End Region
 
 #Region "メソッド"
@@ -504,6 +605,16 @@ Partial Public Class MainForm
         Azuki.Document.Replace(strChar, intBegin, intEnd)
         Azuki.ScrollToCaret()
     End Sub
+
+    ''' <summary>
+    ''' The 6-Key Entry bit of a key (KeyList), or 0 for any other key.
+    ''' </summary>
+    Private Function getSixKey(ByVal keyCode As Keys) As Integer
+        If [Enum].IsDefined(GetType(KeyList), keyCode.ToString) Then
+            Return CInt([Enum].Parse(GetType(KeyList), keyCode.ToString))
+        End If
+        Return 0
+    End Function
 
     ''' <summary>
     ''' Selects the next match after the selection; False when there is none.

@@ -78,6 +78,41 @@ Module Ui
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ''' <summary>
+    ''' Clicks into the control and goes to the end of its text, then sends X key events (xdotool's words, such as
+    ''' "keydown f keyup f ctrl+1"), as a user's keyboard would.
+    ''' </summary>
+    Sub PressKeys(ByVal target As Control, ByVal keys As String)
+        Dim preprocessor As New KeyPreprocessor
+        Application.AddMessageFilter(preprocessor)
+        Dim corner As Point = target.PointToScreen(New Point(target.Width \ 2, 10))
+        Using xdotool As Process = Process.Start("xdotool", String.Format("mousemove {0} {1} click 1 sleep 0.2 key ctrl+End {2}", corner.X, corner.Y, keys))
+            While Not xdotool.HasExited
+                Application.DoEvents()
+            End While
+        End Using
+        Dim settled As Date = Date.Now.AddMilliseconds(300)
+        While Date.Now < settled
+            Application.DoEvents()
+        End While
+        Application.RemoveMessageFilter(preprocessor)
+    End Sub
+
+    ''' <summary>
+    ''' DoEvents skips the key preprocessing (ProcessCmdKey) that Application.Run's loop does
+    ''' before a key message is dispatched; this does it, as the program's own loop would.
+    ''' </summary>
+    Private Class KeyPreprocessor
+        Implements IMessageFilter
+
+        Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            Const WM_KEYFIRST As Integer = &H100, WM_KEYLAST As Integer = &H109
+            Dim target As Control = Control.FromHandle(m.HWnd)
+            Return m.Msg >= WM_KEYFIRST AndAlso m.Msg <= WM_KEYLAST AndAlso target IsNot Nothing AndAlso
+                   target.PreProcessControlMessage(m) = PreProcessControlState.MessageProcessed
+        End Function
+    End Class
+
     Function TempFile(ByVal name As String, ByVal content As String) As String
         Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "tneditor-tests")
         IO.Directory.CreateDirectory(folder)
