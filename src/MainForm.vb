@@ -470,6 +470,29 @@ Partial Public Class MainForm
         showReplaceDialog(False)
     End Sub
 
+    ''' <summary>
+    ''' USB Print: print margins first, then the printer.
+    ''' </summary>
+    Private Sub btnPrintByGeneralPrinter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintByGeneralPrinter.Click
+        Using frm As New TyMarginForm
+            If frm.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then tyPrint()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' USB Emboss: printed through the embosser's generic text driver, with zero margins.
+    ''' </summary>
+    Private Sub btnPrintByTextPrinter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintByTextPrinter.Click
+        tyEmbosser = True
+        tyPrint()
+    End Sub
+
+    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
+        Using frm As New HelpForm
+            frm.ShowDialog(Me)
+        End Using
+    End Sub
+
 #End Region
 
 #Region "メソッド"
@@ -749,17 +772,26 @@ Partial Public Class MainForm
     End Function
 
     ''' <summary>
-    ''' Prints the text from the print position in the editor's font within the margins, one page
-    ''' a call, until the text is done.
+    ''' Prints the text from the print position in the editor's font, line by line within the
+    ''' margins, one page a call, until the text is done.
     ''' </summary>
     Private Sub pDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
-        Dim strRest As String = _printingText.Substring(_printingPosition)
-        Dim intChars As Integer = 0
-        Dim intLines As Integer = 0
-        e.Graphics.MeasureString(strRest, Azuki.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, intChars, intLines)
-        e.Graphics.DrawString(strRest.Substring(0, intChars), Azuki.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
-        _printingPosition += intChars
-        e.HasMorePages = (intChars > 0 AndAlso _printingPosition < _printingText.Length)
+        ' Drawn in points, which Mono's printing also uses: margins come in hundredths of an inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim rectMargin As New RectangleF(e.MarginBounds.Left * 0.72!, e.MarginBounds.Top * 0.72!, _
+                                         e.MarginBounds.Width * 0.72!, e.MarginBounds.Height * 0.72!)
+        Dim sngLineHeight As Single = Azuki.Font.GetHeight(e.Graphics)
+        Dim intLinesPerPage As Integer = Math.Max(1, CInt(Math.Floor(rectMargin.Height / sngLineHeight)))
+        For intLine As Integer = 0 To intLinesPerPage - 1
+            If _printingPosition >= _printingText.Length Then Exit For
+            Dim intEnd As Integer = _printingText.IndexOf(vbLf, _printingPosition)
+            If intEnd < 0 Then intEnd = _printingText.Length - 1
+            Dim strLine As String = _printingText.Substring(_printingPosition, intEnd - _printingPosition + 1)
+            e.Graphics.DrawString(strLine.TrimEnd(ChrW(13), ChrW(10)), Azuki.Font, Brushes.Black, _
+                                  rectMargin.Left, rectMargin.Top + intLine * sngLineHeight)
+            _printingPosition = intEnd + 1
+        Next
+        e.HasMorePages = (_printingPosition < _printingText.Length)
     End Sub
 
 #End Region
