@@ -21,7 +21,6 @@ Namespace Sgry.Azuki
     End Enum
 
     Public Enum ViewType
-        Proportional
         WrappedProportional
         Draft
     End Enum
