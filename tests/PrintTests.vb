@@ -90,4 +90,14 @@ Public Class PrintTests
         Assert.IsType(Of HelpForm)(shown)
         Assert.True(form.Visible)
     End Sub
+
+    <Fact>
+    Public Sub ThePageAndLineDisplayFollowsTheCaret()
+        Settings.tyLinesPerPage = 25
+        Dim form As MainForm = OpenMainForm()
+        form.Azuki.Text = String.Concat(Enumerable.Repeat("|SA|" & vbCrLf, 30))
+        form.Azuki.Document.SetCaretIndex(25, 0)
+        CallPrivate(form, "Timer1_Tick", form.Timer1, EventArgs.Empty)
+        Assert.Equal({"Page: 2", "Line: 26 / 31"}, {form.lblPageNo.Text, form.lblLineNo.Text})
+    End Sub
 End Class
