@@ -43,7 +43,7 @@ Public Class KeysTests
         Assert.Equal({3, 6}, {form.Azuki.Document.AnchorIndex, form.Azuki.Document.CaretIndex})
 
         form.Azuki.Document.SetSelection(13, 13)
-        Assert.Equal({"Find →   [Ctrl+F]", "Search word was not found."}, Answering(Sub() form.cmsFind.PerformClick(), findABC))
+        Assert.Equal({"Find →   [Ctrl+F]", "Search word was not found."}, Answering(Sub() form.cmsFind.PerformClick(), findABC, Press("OK")))
     End Sub
 
     <Fact>

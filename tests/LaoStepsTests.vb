@@ -15,7 +15,7 @@ Public Class LaoStepsTests
         Assert.Equal("|ສະ|ບາຍ|ດີ|" & vbCrLf & "ກຂຄ ຂອບໃຈ", form.Azuki.Text)
 
         form.Azuki.Document.SetSelection(0, 0)
-        Dim messages As List(Of String) = Answering(Sub() form.btnInsertSyllableSeparator.PerformClick())
+        Dim messages As List(Of String) = Answering(Sub() form.btnInsertSyllableSeparator.PerformClick(), Press("OK"))
         Assert.Equal("|ສະ|ບາຍ|ດີ|" & vbCrLf & "|ກຂຄ| |ຂອບ|ໃຈ|", form.Azuki.Text)
         Assert.Contains("1 Errors", messages.Single())
         Dim intBegin, intEnd As Integer
@@ -40,7 +40,7 @@ Public Class LaoStepsTests
     Public Sub TranslateNeedsSyllableMarksThenTurnsTheTextIntoBraille()
         Dim form As MainForm = OpenMainForm()
         form.Azuki.Text = "ສະບາຍດີ"
-        Assert.Contains("""Lao Syllable Mark"" Required.", Answering(Sub() form.btnExecuteReplace.PerformClick()).Single())
+        Assert.Contains("""Lao Syllable Mark"" Required.", Answering(Sub() form.btnExecuteReplace.PerformClick(), Press("OK")).Single())
         Assert.Equal("ສະບາຍດີ", form.Azuki.Text)
 
         form.Azuki.Text = "|ສະ|ບາຍ|ດີ|" & vbCrLf & "|ຂອບ|ໃຈ|"
@@ -87,7 +87,7 @@ Public Class LaoStepsTests
             Sub(dialog)
                 DirectCast(dialog, LinefeedForm).txtInputNumber.Text = "15"
                 Press("OK")(dialog)
-            End Sub)
+            End Sub, Press("OK"))
         Assert.Contains("Success.", messages(1))
         Dim lines As String() = form.Azuki.Text.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.True(lines.Length > 1 And lines.All(Function(l) l.Replace("|", "").Length <= 15))

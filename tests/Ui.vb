@@ -28,27 +28,46 @@ Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs the step and hands each modal dialog it opens to the next answer; a dialog left over is
-    ''' closed. Returns each dialog's message (a message box's text, else the dialog's title).
+    ''' Runs the step and hands each modal dialog it opens to the next answer, and returns each dialog's
+    ''' message (a message box's text, else the dialog's title). An answer runs from the dialog's own
+    ''' message loop, so that a dialog that the answer opens is handled too. A dialog that no answer is
+    ''' left for is closed and fails the step with its message.
     ''' </summary>
     Function Answering(ByVal [step] As Action, ParamArray answers() As Action(Of Form)) As List(Of String)
         Dim messages As New List(Of String)
+        Dim unexpected As New List(Of String)
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim seen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim answered As New Dictionary(Of Form, Date)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick,
             Sub()
+                Dim stuck As Form = answered.Keys.FirstOrDefault(Function(f) f.Visible AndAlso answered(f) < Date.Now.AddSeconds(-1))
+                If stuck IsNot Nothing Then
+                    answered.Remove(stuck)
+                    unexpected.Add(stuck.Text & " stayed open after its answer")
+                    stuck.Close()
+                End If
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not seen.Contains(f))
                 If dialog Is Nothing Then Return
                 seen.Add(dialog)
                 Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 messages.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
-                Try
-                    If pending.Count > 0 Then pending.Dequeue()(dialog) Else dialog.Close()
-                Catch ex As Exception
-                    messages.Add("answer failed: " & ex.Message)
+                If pending.Count = 0 Then
+                    unexpected.Add(messages.Last())
                     dialog.Close()
-                End Try
+                    Return
+                End If
+                Dim answer As Action(Of Form) = pending.Dequeue()
+                dialog.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            answer(dialog)
+                        Catch ex As Exception
+                            unexpected.Add("answer failed: " & ex.Message)
+                        End Try
+                        answered(dialog) = Date.Now
+                    End Sub))
             End Sub
         timer.Start()
         Try
@@ -57,6 +76,7 @@ Module Ui
         Finally
             timer.Dispose()
         End Try
+        If unexpected.Count > 0 Then Assert.Fail("Dialog not answered as the test expects: " & String.Join(" / ", unexpected))
         Return messages
     End Function
 
@@ -65,9 +85,14 @@ Module Ui
         Return Sub(dialog) AllControls(dialog).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = buttonText).PerformClick()
     End Function
 
-    ''' <summary>Types the path into a file dialog's "File name:" box and clicks Open or Save.</summary>
+    ''' <summary>
+    ''' Goes to the Personal place (the folder that the dialog remembers may be gone), types the path
+    ''' into a file dialog's "File name:" box and clicks Open or Save.
+    ''' </summary>
     Function ChooseFile(ByVal path As String) As Action(Of Form)
         Return Sub(dialog)
+                   Dim personal As Control = AllControls(dialog).First(Function(c) c.GetType().Name = "PopupButton" AndAlso c.Text = "Personal")
+                   GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(personal, {EventArgs.Empty})
                    Dim label As Label = AllControls(dialog).OfType(Of Label)().First(Function(l) l.Text = "File name:")
                    AllControls(dialog).OfType(Of ComboBox)().OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First().Text = path
                    Press(If(dialog.Text = "Open", "Open", "Save"))(dialog)
