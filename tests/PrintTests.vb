@@ -88,6 +88,8 @@ Public Class PrintTests
                                                          Press("OK")(dialog)
                                                      End Sub)
         Assert.IsType(Of HelpForm)(shown)
+        ' The caption of the help window and of every message box, when the program is the entry assembly.
+        Assert.Equal("TN Braille Editor", New ApplicationServices.AssemblyInfo(GetType(MainForm).Assembly).Title)
         Assert.True(form.Visible)
     End Sub
 
