@@ -19,6 +19,16 @@ Public Class KeysTests
     End Sub
 
     <Fact>
+    Public Sub EnterEndsTheLineWithCrLfAsTheFileLinesEnd()
+        Dim form As MainForm = OpenMainForm()
+        form.Azuki.Text = "ABC" & vbCrLf & "DEF"
+        PressKeys(form.Azuki, "key x y z Return x y z")
+        Assert.Equal("ABC" & vbCrLf & "DEFxyz" & vbCrLf & "xyz", form.Azuki.Text)
+        CallPrivate(form, "Timer1_Tick", form.Timer1, EventArgs.Empty)
+        Assert.Equal("Line: 3 / 3", form.lblLineNo.Text)
+    End Sub
+
+    <Fact>
     Public Sub ShortcutKeysInsertTheCharactersTheirMenuItemsShow()
         Dim form As MainForm = OpenMainForm()
         PressKeys(form.Azuki, "key ctrl+1 key ctrl+shift+2 key ctrl+shift+comma key ctrl+period key ctrl+apostrophe key ctrl+shift+apostrophe key ctrl+backslash key ctrl+bracketleft key ctrl+bracketright")

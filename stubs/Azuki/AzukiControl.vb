@@ -150,6 +150,14 @@ Namespace Sgry.Azuki.WinForms
             Return True
         End Function
 
+        ''' <summary>Enter puts CR+LF in the document, as the editor it stands for does (Mono's TextBox puts LF).</summary>
+        Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            If e.Handled OrElse e.KeyChar <> ChrW(13) OrElse [ReadOnly] Then Return
+            SelectedText = vbCrLf
+            e.Handled = True
+        End Sub
+
         Protected Overrides Sub WndProc(ByRef m As Message)
             MyBase.WndProc(m)
             Const WM_PAINT As Integer = &HF
