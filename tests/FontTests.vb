@@ -29,14 +29,27 @@ Public Class FontTests
         Assert.Equal(69 + 12 * 40, form.RightMargin.Left)
     End Sub
 
+    ''' <summary>Rows of the editor on screen that are red across: the page separators in view.</summary>
+    Private Shared Function SeparatorsInView(ByVal form As MainForm) As Integer
+        Application.DoEvents()
+        Dim area As Rectangle = form.Azuki.RectangleToScreen(form.Azuki.ClientRectangle)
+        Using shot As New Bitmap(area.Width, area.Height), g As Graphics = Graphics.FromImage(shot)
+            g.CopyFromScreen(area.Location, Point.Empty, area.Size)
+            Return Enumerable.Range(0, area.Height).Count(Function(y) Enumerable.Range(0, area.Width \ 2).All(Function(x) shot.GetPixel(x, y).ToArgb() = Color.Red.ToArgb()))
+        End Using
+    End Function
+
     <Fact>
-    Public Sub ShowPageSeparatorTurnsTheSeparatorsOffAndOn()
+    Public Sub ShowPageSeparatorDrawsTheSeparatorsInAScrolledViewOrNone()
         Settings.tyLinesPerPage = 25
         Dim form As MainForm = OpenMainForm()
-        Assert.Equal(25, form.Azuki.PageLines)
+        form.Azuki.Text = String.Concat(Enumerable.Range(1, 60).Select(Function(i) "ABC " & i & vbCrLf))
+        PressKeys(form.Azuki, "")
+        Assert.Equal(1, SeparatorsInView(form))
         form.cmsShowSeparatorOnLineNumber.PerformClick()
-        Assert.Equal(0, form.Azuki.PageLines)
+        Assert.Equal(0, SeparatorsInView(form))
         form.cmsShowSeparatorOnLineNumber.PerformClick()
         Assert.Equal(25, form.Azuki.PageLines)
+        Assert.Equal(1, SeparatorsInView(form))
     End Sub
 End Class

@@ -2,6 +2,7 @@
 ' edits its Document. Properties that only change how the real control paints hold their
 ' value; PageLines draws a separator under every PageLines-th line.
 Imports System.Drawing
+Imports System.Reflection
 Imports System.Windows.Forms
 
 Namespace Sgry.Azuki
@@ -165,9 +166,12 @@ Namespace Sgry.Azuki.WinForms
         End Sub
 
         Private Sub DrawPageSeparators()
+            ' Mono's GetPositionFromCharIndex adds the scroll offset where it should take it away.
+            Dim view As Object = GetType(TextBoxBase).GetField("document", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Me)
+            Dim scrolled As Integer = CInt(view.GetType().GetProperty("ViewPortY", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(view))
             Using g As Graphics = CreateGraphics(), pen As New Pen(Color.Red)
                 For line As Integer = _pageLines To _document.LineCount - 1 Step _pageLines
-                    Dim y As Integer = GetPositionFromCharIndex(_document.GetLineHeadIndex(line)).Y - 1
+                    Dim y As Integer = GetPositionFromCharIndex(_document.GetLineHeadIndex(line)).Y - 2 * scrolled - 1
                     If y > ClientSize.Height Then Exit For
                     If y >= 0 Then g.DrawLine(pen, 0, y, ClientSize.Width, y)
                 Next
