@@ -10,6 +10,10 @@ and pseudo fonts.
 Mono's GDI+ measures a font only when fontconfig knows it, so this also writes fonts.conf:
 the system's font setup plus this folder. The start command names it in FONTCONFIG_FILE, and
 the fonts then count as installed.
+fonts.conf also maps Microsoft Sans Serif, Windows' dialog font that the forms are scaled from
+(AutoScaleDimensions 6x13), to Liberation Sans (fonts-liberation), which has Arial's metrics.
+Otherwise fontconfig answers it with DejaVu Sans, which measures larger, and Mono scales every
+control up while the forms keep their size: the editor then ends under the F1-F10 bar.
 Usage: make_fonts.py OUTPUT_DIR
 """
 import os
@@ -43,7 +47,10 @@ def main(out_dir):
     with open(os.path.join(out_dir, "fonts.conf"), "w") as conf:
         conf.write('<?xml version="1.0"?>\n<!DOCTYPE fontconfig SYSTEM "fonts.dtd">\n<fontconfig>\n'
                    '  <include ignore_missing="yes">/etc/fonts/fonts.conf</include>\n'
-                   '  <dir>%s</dir>\n</fontconfig>\n' % os.path.abspath(out_dir))
+                   '  <dir>%s</dir>\n'
+                   '  <alias binding="same"><family>Microsoft Sans Serif</family>'
+                   '<prefer><family>Liberation Sans</family></prefer></alias>\n'
+                   '</fontconfig>\n' % os.path.abspath(out_dir))
 
 
 if __name__ == "__main__":
