@@ -1,5 +1,6 @@
 ''' <summary>
-''' The font buttons and menu, the size list, and the page separator and right margin markers.
+''' The font buttons and menu, the size list, the page separator and right margin markers, and the
+''' layout that the dialog font scales.
 ''' </summary>
 Public Class FontTests
 
@@ -51,5 +52,17 @@ Public Class FontTests
         form.cmsShowSeparatorOnLineNumber.PerformClick()
         Assert.Equal(25, form.Azuki.PageLines)
         Assert.Equal(1, SeparatorsInView(form))
+    End Sub
+
+    <Fact>
+    Public Sub TheEditorEndsAtTheFKeyBarAtTheStartAndAfterAResize()
+        Settings.tyFormWidth = 1270
+        Settings.tyFormHeight = 700
+        Dim form As MainForm = OpenMainForm()
+        Assert.Equal(form.GroupBox7.Top, form.Azuki.Bottom)
+        form.Size = New Size(1100, 650)
+        form.cmbFontSize.SelectedItem = "16"
+        Application.DoEvents()
+        Assert.Equal(form.GroupBox7.Top, form.Azuki.Bottom)
     End Sub
 End Class

@@ -159,6 +159,14 @@ Namespace Sgry.Azuki.WinForms
             e.Handled = True
         End Sub
 
+        ''' <summary>
+        ''' The height that anchoring gives counts as set, as in the editor it stands for: Mono's TextBox
+        ''' goes back to the last height set by hand when its font changes, short of its anchors.
+        ''' </summary>
+        Protected Overrides Sub SetBoundsCore(x As Integer, y As Integer, width As Integer, height As Integer, specified As BoundsSpecified)
+            MyBase.SetBoundsCore(x, y, width, height, specified Or BoundsSpecified.Height)
+        End Sub
+
         Protected Overrides Sub WndProc(ByRef m As Message)
             MyBase.WndProc(m)
             Const WM_PAINT As Integer = &HF
