@@ -472,6 +472,8 @@ Public NotInheritable Class CommonLao2TenjiUtility
                 End If
             Next
             lstCrLfMerged.Add(strCRaddedLine)
+            ' A line break of the text itself: no mark moves across it
+            FourRowDefult = lstCrLfMerged.Count
         Next
 
         ' ****

@@ -28,5 +28,8 @@ Public Class TranslationTests
     Public Sub WordWrapBreaksBetweenSyllablesWithinTheWidth()
         Dim wrapped As String = CommonLao2TenjiUtility.ConvertSyllabledLao2Cr(New StringBuilder("|SA|V*Y|D2|KOV|:1J|" & vbCrLf), 7, "\|").ToString()
         Assert.Equal("|SA|V*Y|D2|" & vbCrLf & "|KOV|:1J|", wrapped)
+        ' A mark that must not end a line ("8") stays where the text itself ends the line.
+        wrapped = CommonLao2TenjiUtility.ConvertSyllabledLao2Cr(New StringBuilder("|SA|8|" & vbCrLf & "|KOV|"), 7, "\|").ToString()
+        Assert.Equal("|SA|8|" & vbCrLf & "|KOV|", wrapped)
     End Sub
 End Class
