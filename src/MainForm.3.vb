@@ -75,6 +75,7 @@ Partial Public Class MainForm
                 p.Start()
                 p.WaitForExit()
                 p.Close()
+                IO.File.Delete(tmpFile)
             End If
         Catch ex As Exception
             CommonMessageBox.ShowError(ex.Message)
@@ -282,7 +283,8 @@ Partial Public Class MainForm
         Else
             cmsHideSyllableMark.Font = New Font(menuFile, menuFile.Style And Not FontStyle.Bold)
         End If
-        menuFile.Dispose()
+        ' A font that the item takes from the menu is the menu's own, which stays.
+        If menuFile IsNot ContextMenuStripForAlt.Font Then menuFile.Dispose()
 
         menuFile = cms6KeyEntry.Font
         If chkExec6point.Checked Then
@@ -290,7 +292,7 @@ Partial Public Class MainForm
         Else
             cms6KeyEntry.Font = New Font(menuFile, menuFile.Style And Not FontStyle.Bold)
         End If
-        menuFile.Dispose()
+        If menuFile IsNot ContextMenuStripForAlt.Font Then menuFile.Dispose()
 
         Me.ContextMenuStripForAlt.Show(p)
 
