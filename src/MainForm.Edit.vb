@@ -284,11 +284,6 @@ Partial Public Class MainForm
   End Sub
 
   Private Sub tyFileAppend()
-    ' An appended file starts on its own line. Unless the text is empty or already ends with LF,
-    ' CRLF is added first.
-    If Azuki.Document.Text.Length > 0 AndAlso Microsoft.VisualBasic.Right(Azuki.Text, 1) <> vbLf Then _
-       Azuki.Text &= vbNewLine
-
     Try
       With Me.OpenFileDialog
         .RestoreDirectory = True
@@ -299,6 +294,10 @@ Partial Public Class MainForm
           strSelectedFilePath = strSelectedFilePath.Replace("""", "")
 
           Dim contents As String = My.Computer.FileSystem.ReadAllText(strSelectedFilePath)
+          ' An appended file starts on its own line. Unless the text is empty or already ends with
+          ' LF, CRLF is added first.
+          If Azuki.Document.Text.Length > 0 AndAlso Microsoft.VisualBasic.Right(Azuki.Text, 1) <> vbLf Then _
+             Azuki.Text &= vbNewLine
           ' Inserts at the end. The selection below and tyRestoreCursur leave the caret at the
           ' end, with U+200B stripped from the whole document, including the new text.
           Azuki.Document.Replace(contents, Azuki.Document.Length, Azuki.Document.Length)
@@ -308,11 +307,8 @@ Partial Public Class MainForm
         End If
       End With
     Catch ex As Exception
-      ' Any failure, including an unreadable file, closes the form and ends the application after
-      ' the message.
+      ' Any failure, including an unreadable file, is shown and the text is kept as it was.
       CommonMessageBox.ShowError(ex.Message)
-      Me.Close()
-      End
     End Try
   End Sub
 

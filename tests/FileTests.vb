@@ -37,6 +37,15 @@ Public Class FileTests
         Answering(Sub() form.cmsFileAppend.PerformClick(), ChooseFile(TempFile("more.xbrl", "|D2|")))
         Assert.Equal("|SA|" & vbCrLf & "|D2|", form.Azuki.Text)
         Assert.Equal(form.Azuki.Text.Length, form.Azuki.Document.CaretIndex)
+
+        ' A file that cannot be read, here one that another program holds locked, is reported and
+        ' the text stays as it was.
+        Dim locked As String = TempFile("locked.xbrl", "|KOV|")
+        Using holder As New IO.FileStream(locked, IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            Answering(Sub() form.cmsFileAppend.PerformClick(), ChooseFile(locked), Press("OK"))
+        End Using
+        Assert.Equal("|SA|" & vbCrLf & "|D2|", form.Azuki.Text)
+        Assert.True(form.Visible)
     End Sub
 
     <Fact>

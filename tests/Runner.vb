@@ -13,11 +13,15 @@ Module Runner
         If args.Length > 0 AndAlso IO.File.Exists(args(0)) Then Return ReportStart(args)
         Dim passed As Integer = 0
         Dim failed As Integer = 0
+        ' A step that ends the program would otherwise end the run with exit code 0.
+        Dim running As String = Nothing
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If running IsNot Nothing Then Environment.FailFast("The program ended in " & running)
         For Each type As Type In GetType(Runner).Assembly.GetTypes()
             For Each method As MethodInfo In type.GetMethods()
                 If method.GetCustomAttributes(GetType(FactAttribute), False).Length = 0 OrElse _
                    (args.Length > 0 AndAlso Not args.Any(Function(name) method.Name.Contains(name))) Then Continue For
                 Settings.Reset()
+                running = method.Name
                 Try
                     method.Invoke(Activator.CreateInstance(type), Nothing)
                     passed += 1
@@ -25,6 +29,7 @@ Module Runner
                     failed += 1
                     Console.WriteLine("FAIL {0}.{1}: {2}", type.Name, method.Name, ex.InnerException)
                 End Try
+                running = Nothing
                 For Each form As Form In Application.OpenForms.Cast(Of Form).ToList()
                     form.Dispose()
                 Next
