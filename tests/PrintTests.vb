@@ -37,6 +37,7 @@ Public Class PrintTests
         Answering(Sub() form.btnPrintByGeneralPrinter.PerformClick(),
                   Sub(dialog)
                       DirectCast(dialog, TyMarginForm).MarginL.Text = "30"
+                      DirectCast(dialog, TyMarginForm).MarginR.Text = ""
                       Press("OK")(dialog)
                   End Sub,
                   Sub(dialog)
@@ -44,7 +45,8 @@ Public Class PrintTests
                       dialog.Close()
                   End Sub)
         Assert.Equal(30, CInt(Settings.tyLeftMargin))
-        Assert.Equal({100, 60, 60, 60}, {margins.Left, margins.Right, margins.Top, margins.Bottom})
+        ' A margin left empty is raised to the least, 10.
+        Assert.Equal({100, 20, 60, 60}, {margins.Left, margins.Right, margins.Top, margins.Bottom})
 
         Dim text As String = String.Concat(Enumerable.Range(1, 150).Select(Function(i) "|LINE|" & i & "|" & vbCrLf))
         Dim linesFit As Integer
