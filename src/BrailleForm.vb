@@ -78,6 +78,7 @@ Public Class BrailleForm
         _dicFontFamily.Add(strItem(0), myFamily(ndex))
       End If
     Next
+    objInstalledFonts.Dispose()
 
     ' Only when some family is not installed is the matching .ttf beside the executable loaded
     ' privately. The ContainsKey check keeps an installed family from being added twice, which

@@ -106,8 +106,9 @@ Public Class tyHeaderHooterForm
             tySpace = ""
             If tyFooter2PageShow.Checked Then  'ページ番号を表示する場合
                 tySpace = tyNum
+                If tyFooter2Left.Text <> "" Then tySpace = " " + tySpace
             End If
-            tyPreviewF2.Text = tyFooter2Left.Text + " " + tySpace + tyFooter2Right.Text
+            tyPreviewF2.Text = tyFooter2Left.Text + tySpace + tyFooter2Right.Text
         End If
 
 
@@ -144,11 +145,11 @@ Public Class tyHeaderHooterForm
         ' is not a number raises an exception here, before any setting is written.
         tyNumL = tyLinesPerPage.Text - tyHeadFoot
 
-        ' The text box is converted to a number implicitly and the quotient is a Double, so this
-        ' is the ceiling of total lines over body lines plus the start page. For example, 100
-        ' total lines, 30 lines per page and all four lines shown give 26 body lines; 100 / 26 + 1
-        ' is about 4.85, which becomes "5".
-        tyNumP = Math.Ceiling(My.Settings.tyTotalLines / tyNumL + tyPageStartAt.Text)
+        ' The text box is converted to a number implicitly, so this is the last page's number: the
+        ' pages that the total lines fill, counted from the start page. For example, 100 total
+        ' lines, 30 lines per page and all four lines shown give 26 body lines; 100 / 26 is about
+        ' 3.85, 4 pages, so start page 1 ends at "4".
+        tyNumP = Math.Ceiling(My.Settings.tyTotalLines / tyNumL) + tyPageStartAt.Text - 1
 
         My.Settings.tyPageStartAt = tyPageStartAt.Text
         My.Settings.tyPageLowered = tyPageLowered.Checked

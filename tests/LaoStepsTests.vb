@@ -113,5 +113,14 @@ Public Class LaoStepsTests
         ' Four lines a page: a header, two body lines and the footer with the page number.
         Assert.Equal(String.Join(vbCrLf, "TITLE", "L1", "L2", "#A ", "TITLE", "L3", "", "#B ", ""), form.Azuki.Text)
         Assert.Equal(4, form.Azuki.PageLines)
+
+        ' The width check measures the last page's number: 27 lines at 3 a page end on page 9.
+        Settings.tyHeader1PageShow = True
+        Settings.tyHeader1Right = "R"
+        Settings.tyFooter2 = False
+        Settings.tyLineWidth = 10
+        form.Azuki.Text = String.Concat(Enumerable.Repeat("L" & vbCrLf, 27))
+        Answering(Sub() form.Button1.PerformClick(), Sub(dialog) DirectCast(dialog, tyHeaderHooterForm).tyOK.PerformClick())
+        Assert.EndsWith(String.Join(vbCrLf, "TITLE #I R", "L", "L", "L", ""), form.Azuki.Text)
     End Sub
 End Class
