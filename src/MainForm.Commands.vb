@@ -579,15 +579,15 @@ Partial Public Class MainForm
 
 #End Region
 
-    Private Sub Form1_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
+    Private Sub MainForm_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
         '1の窓サイズがMAX時なら書込しない。
         If Me.WindowState <> Windows.Forms.FormWindowState.Maximized Then
             ' The previous size moves to the "2" settings before the current size overwrites it.
             My.Settings.tyFormWidth2 = My.Settings.tyFormWidth
             My.Settings.tyFormHeight2 = My.Settings.tyFormHeight
             Dim cntr As Control = CType(sender, Control)
-            My.Settings.tyFormWidth = CType(cntr.Width, Integer)
-            My.Settings.tyFormHeight = CType(cntr.Height, Integer)
+            My.Settings.tyFormWidth = cntr.Width
+            My.Settings.tyFormHeight = cntr.Height
         End If
         ' Settings are saved on every Resize event, including while maximized.
         My.Settings.Save()

@@ -1,6 +1,6 @@
 Public Class TyMarginForm
 
-    Private Sub TyMarginForm2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub TyMarginForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Location = New Point(350, 250)
         MarginL.Text = My.Settings.tyLeftMargin.ToString
         MarginR.Text = My.Settings.tyRightMargin.ToString

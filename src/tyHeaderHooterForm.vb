@@ -20,7 +20,7 @@ Public Class tyHeaderHooterForm
     ''' Fills the controls from the saved settings and builds the previews with the start page
     ''' number only.
     ''' </summary>
-    Private Sub TyMarginForm2(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub tyHeaderHooterForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim i As Integer
 
