@@ -739,12 +739,12 @@ Public NotInheritable Class CommonLao2TenjiUtility
         strLaoStreamText = strLaoStreamText.Replace(" )", ")")
         strLaoStreamText = strLaoStreamText.Replace(") ", ")")
         strLaoStreamText = strLaoStreamText.Replace(")", "ķ")
-        strLaoStreamText = strLaoStreamText.Replace(" " & ChrW(&H201C), ChrW(&H201C))
-        strLaoStreamText = strLaoStreamText.Replace(ChrW(&H201C) & " ", ChrW(&H201C))
-        strLaoStreamText = strLaoStreamText.Replace(ChrW(&H201C), "ĸ"c)
-        strLaoStreamText = strLaoStreamText.Replace(" " & ChrW(&H201D), ChrW(&H201D))
-        strLaoStreamText = strLaoStreamText.Replace(ChrW(&H201D) & " ", ChrW(&H201D))
-        strLaoStreamText = strLaoStreamText.Replace(ChrW(&H201D), "İ"c)
+        strLaoStreamText = strLaoStreamText.Replace(" " & MainForm.SpecialChars.LeftDoubleQuote, MainForm.SpecialChars.LeftDoubleQuote)
+        strLaoStreamText = strLaoStreamText.Replace(MainForm.SpecialChars.LeftDoubleQuote & " ", MainForm.SpecialChars.LeftDoubleQuote)
+        strLaoStreamText = strLaoStreamText.Replace(MainForm.SpecialChars.LeftDoubleQuote, "ĸ"c)
+        strLaoStreamText = strLaoStreamText.Replace(" " & MainForm.SpecialChars.RightDoubleQuote, MainForm.SpecialChars.RightDoubleQuote)
+        strLaoStreamText = strLaoStreamText.Replace(MainForm.SpecialChars.RightDoubleQuote & " ", MainForm.SpecialChars.RightDoubleQuote)
+        strLaoStreamText = strLaoStreamText.Replace(MainForm.SpecialChars.RightDoubleQuote, "İ"c)
         strLaoStreamText = strLaoStreamText.Replace(" …", "…")
         strLaoStreamText = strLaoStreamText.Replace("… ", "…")
         strLaoStreamText = strLaoStreamText.Replace("…"c, "ħ"c)
@@ -801,9 +801,7 @@ Public NotInheritable Class CommonLao2TenjiUtility
     End Function
 
     Private Shared Function NI000(ByVal m As Match) As String
-        Dim strTarget As String = m.Value
-        Dim intIndex As Integer = m.Index
-        Return "|" & ChrW(7) & CStr(intIndex) & ChrW(7) & "|"
+        Return "|" & ChrW(7) & CStr(m.Index) & ChrW(7) & "|"
     End Function
 
     Private Shared Function NI001(ByVal m As Match) As String

@@ -53,7 +53,7 @@ Partial Public Class MainForm
                 Dim tmpFile As String = IO.Path.GetTempFileName()
                 ' The zero-width space (U+200B) and "|" are both removed before output, so neither
                 ' reaches the printer.
-                Dim strSuperZws As Char = CChar(ChrW(&H200B))
+                Dim strSuperZws As Char = ChrW(&H200B)
                 Dim strText As String = Azuki.Text
                 strText = strText.Replace("|", "")
                 strText = strText.Replace(CStr(strSuperZws), "")
@@ -604,7 +604,7 @@ Partial Public Class MainForm
         Dim start As Integer = 0
         Dim [end] As Integer = Azuki.Document.Length
 
-        Dim buf() As String = Split(Azuki.Document.GetTextInRange(start, [end]).ToString, vbNewLine)
+        Dim buf() As String = Split(Azuki.Document.GetTextInRange(start, [end]), vbNewLine)
         ' Splitting on CRLF leaves one piece after the last newline, so the count is pieces minus
         ' one. Example: "a\r\nb\r\n" splits into 3 pieces and counts 2 lines. A last line without
         ' CRLF is not counted.
@@ -638,7 +638,7 @@ Partial Public Class MainForm
 
             ' The text is split again because a CRLF may just have been appended, which changes
             ' the line count.
-            buf = Split(Azuki.Document.GetTextInRange(start, [end]).ToString, vbNewLine)
+            buf = Split(Azuki.Document.GetTextInRange(start, [end]), vbNewLine)
             intWholeLineCount = buf.Length - 1
 
             Dim intTxt As Integer = 0

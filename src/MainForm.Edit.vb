@@ -112,11 +112,11 @@ Partial Public Class MainForm
   End Sub
 
   ''' <summary>
-  ''' Literal replace-all of TYi with TYj over the selection, or over the whole document when the
-  ''' selection is empty. The work is done on a scratch copy, so the main document gets one Replace,
-  ''' and none at all when nothing matched.
+  ''' Literal replace-all of strFindPattern with strReplaceTo over the selection, or over the whole
+  ''' document when the selection is empty. The work is done on a scratch copy, so the main document
+  ''' gets one Replace, and none at all when nothing matched.
   ''' </summary>
-  Private Sub tySpecialEdit(ByVal TYi As String, ByVal TYj As String)
+  Private Sub tySpecialEdit(ByVal strFindPattern As String, ByVal strReplaceTo As String)
     Dim intBegin As Integer = 0
     Dim intEnd As Integer = 0
     Azuki.Document.GetSelection(intBegin, intEnd)
@@ -124,8 +124,6 @@ Partial Public Class MainForm
       intBegin = 0
       intEnd = Azuki.Document.Length
     End If
-    Dim strFindPattern As String = TYi
-    Dim strReplaceTo As String = TYj
 
     _searchContext.TextPattern = strFindPattern
     _searchContext.TextPatternTo = strReplaceTo
@@ -324,7 +322,6 @@ Partial Public Class MainForm
     ' Line breaks are counted as CR characters before the selection start, and the line shown is
     ' that count plus one.
     strBefore = Azuki.Document.GetTextInRange(0, intBegin)
-    strWithoutCr = strBefore
     strWithoutCr = strBefore.Replace(vbCr, "")
     intLinesPerPage = CInt(My.Settings.tyLinesPerPage)
     If intLinesPerPage = 0 Then

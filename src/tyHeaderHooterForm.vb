@@ -374,7 +374,7 @@ Public Class tyHeaderHooterForm
             locFamily = fonts(i).Name
             ' The installed family name must match the key exactly.
             If instFont.ContainsKey(locFamily) Then 'インストール済みのフォントに含まれていた場合
-                keyName = CType(instFont(locFamily), String())(0) 'キー名（フォントの名称）
+                keyName = instFont(locFamily)(0) 'キー名（フォントの名称）
                 _dicFontFamily.Add(keyName, fonts(i))
             End If
         Next
